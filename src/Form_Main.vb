@@ -144,8 +144,9 @@ Public Class Form_Main
     Private Sub Button_Info_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Info.Click
         'Create an instance of the About Box
         Dim fInfo As New AboutBox
-        'Show About Box and handle distroy by itself
+        'Show About Box, then destroy it, as a closed modal form is only hidden
         fInfo.ShowDialog()
+        fInfo.Dispose()
     End Sub
 
     Private Sub AxWindowsMediaPlayer_MediaError(ByVal sender As System.Object, ByVal e As AxWMPLib._WMPOCXEvents_MediaErrorEvent) Handles AxWindowsMediaPlayer.MediaError
