@@ -28,14 +28,21 @@ Public Class FormMainTests
     End Sub
 
     ' Runs action; the first modal window that it opens goes to answer. Any window still open
-    ' after that is closed, so that no test hangs.
+    ' after that is closed, so that no test hangs. An answer that throws closes its window too,
+    ' as a window left open by a broken modal loop can't be closed later, and fails the test.
     Private Shared Sub WithDialog(ByVal action As Action, ByVal answer As Action(Of Form))
         Dim answered As Boolean = False
+        Dim failure As Exception = Nothing
         Using timer As New Timer With {.Interval = 100}
             AddHandler timer.Tick, Sub()
                                        For Each dialog As Form In Application.OpenForms
                                            If dialog.Modal Then
-                                               If answered Then dialog.Close() Else answer(dialog)
+                                               Try
+                                                   If answered Then dialog.Close() Else answer(dialog)
+                                               Catch ex As Exception
+                                                   failure = ex
+                                                   dialog.Close()
+                                               End Try
                                                answered = True
                                                Exit For
                                            End If
@@ -44,6 +51,7 @@ Public Class FormMainTests
             timer.Start()
             action()
         End Using
+        If failure IsNot Nothing Then Throw failure
     End Sub
 
     ' The text of the message box that action shows (Mono's keeps it in msgbox_text), or Nothing.
