@@ -94,16 +94,21 @@ Public Class FormMainTests
 
     <Fact>
     Public Sub OpenPlaysTheChosenFileAndCancelLeavesThePlayerEmpty()
-        Dim chosen As String = Path.GetTempFileName()
+        ' The dialog starts in a folder of the test's own: Mono's reads each file of the folder it shows,
+        ' and hangs on a pipe, such as those that dotnet leaves in the temp folder.
+        Dim folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Dim chosen As String = Path.Combine(folder, "chosen.wma")
+        File.WriteAllText(chosen, "")
+        form.OpenFileDialog.InitialDirectory = folder
         WithDialog(AddressOf form.Button_Open.PerformClick, Sub(dialog)
                                                                dialog.ActiveControl.Text = chosen
                                                                CType(dialog.AcceptButton, Button).PerformClick()
                                                            End Sub)
         Assert.Equal(chosen, form.AxWindowsMediaPlayer.URL)
         Assert.Equal(chosen, form.AxWindowsMediaPlayer.Text)
-        File.Delete(chosen)
         WithDialog(AddressOf form.Button_Open.PerformClick, Sub(dialog) CType(dialog.CancelButton, Button).PerformClick())
         Assert.Equal("", form.AxWindowsMediaPlayer.URL)
+        Directory.Delete(folder, True)
     End Sub
 
     <Fact>
