@@ -40,7 +40,7 @@ Public Class Form_Main
             strYear_2 = CStr(strYear Mod 10) '9
             ' The year is built from its tens and units digits so that it stays two digits long.
             ' For example, 2012 gives "12" and 2005 gives "05".
-            strYearCopy = CStr(strYear_1 & strYear_2) '99
+            strYearCopy = strYear_1 & strYear_2 '99
             'Combine QURL
             QURL = "mms://vod.phoenixtv.com/" & strYear & "/free/" & strYearCopy & strMonth & strDay & "srx.wma"
             'Button Enabled/Desabled Part
@@ -91,7 +91,7 @@ Public Class Form_Main
             strYear_1 = CStr(strYear Mod 100) '99
             strYear_1 = CStr(strYear_1 \ 10) '9
             strYear_2 = CStr(strYear Mod 10) '9
-            strYearCopy = CStr(strYear_1 & strYear_2) '99
+            strYearCopy = strYear_1 & strYear_2 '99
             'Combine QURL
             QURL = "mms://vod.phoenixtv.com/" & strYear & "/free/" & strYearCopy & strMonth & strDay & "srx.wma"
             'Button Enabled/Desabled Part
